@@ -118,6 +118,8 @@ Public Class frmData
                 cboCook.DisplayMember = "料理"
 
         End Select
+        ' Set after binding, since Mono sizes AllCells columns over a new row whose cells are not made yet.
+        dgvData.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
         Start = False
     End Sub
 

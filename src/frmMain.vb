@@ -16,10 +16,10 @@ Public Class frmMain
     '
     '**************************************************************************
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim strIMAGE_FOLDER As String = Application.StartupPath & "\image\"
+        Dim strIMAGE_FOLDER As String = Application.StartupPath & "/image/"
         ' This file must exist: any ingredient with no image of its own loads it, and
         ' Image.FromFile throws if it is missing.
-        Dim strNONE_IMAGE As String = Application.StartupPath & "\image\画像なし.jpg"
+        Dim strNONE_IMAGE As String = Application.StartupPath & "/image/画像なし.jpg"
 
         Dim i As Integer
         Dim iFileExst As Integer
@@ -45,7 +45,6 @@ Public Class frmMain
             .Location = New Point(0, 0)
             .Size = pnlMain.Size
             .Visible = True
-            AddHandler tbc.Selected, AddressOf TabControl_Selected
         End With
         Dim strTab As String
         Dim tbp As TabPage
@@ -81,6 +80,8 @@ Public Class frmMain
             '長方形の中にlistviewを張り込みます
             tbp.Controls.Add(lsv)
         Next
+        ' Added once every tab holds its list, since Mono raises Selected as the first tab is added.
+        AddHandler tbc.Selected, AddressOf TabControl_Selected
         'SQL文を変更して食材を取得する
         Dim strFood As String
 
