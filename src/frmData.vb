@@ -137,31 +137,36 @@ Public Class frmData
         ' Pairings of deleted rows are removed first on their own connection, because
         ' Adapter.Update below deletes only the rows of the shown table.
         Cnct.Open()
-        ' 削除された行をDBで消す ＊参考書にはDELETEを更新時に自動作成するから無視でいいとある
-        Select Case Data_Mode
-            Case Mode_Name.食材
-                For Each Row As DataRow In DaTarget.Rows
-                    If Row.RowState = DataRowState.Deleted Then
-                        ' A deleted row throws if its current version is read, so the ID is taken
-                        ' from the original version.
-                        ID = Row("ID", DataRowVersion.Original)
-                        Command.CommandText = "DELETE FROM 組合せ WHERE 食材 = " & CStr(ID)
-                        Command.ExecuteNonQuery()
-                    End If
-                Next Row
-            Case Mode_Name.料理
-                For Each Row As DataRow In DaTarget.Rows
-                    If Row.RowState = DataRowState.Deleted Then
-                        ID = Row("ID", DataRowVersion.Original)
-                        Command.CommandText = "DELETE FROM 組合せ WHERE 料理 = " & CStr(ID)
-                        Command.ExecuteNonQuery()
-                    End If
-                Next Row
-        End Select
-        Cnct.Close()
+        Try
+            ' 削除された行をDBで消す ＊参考書にはDELETEを更新時に自動作成するから無視でいいとある
+            Select Case Data_Mode
+                Case Mode_Name.食材
+                    For Each Row As DataRow In DaTarget.Rows
+                        If Row.RowState = DataRowState.Deleted Then
+                            ' A deleted row throws if its current version is read, so the ID is taken
+                            ' from the original version.
+                            ID = Row("ID", DataRowVersion.Original)
+                            Command.CommandText = "DELETE FROM 組合せ WHERE 食材 = " & CStr(ID)
+                            Command.ExecuteNonQuery()
+                        End If
+                    Next Row
+                Case Mode_Name.料理
+                    For Each Row As DataRow In DaTarget.Rows
+                        If Row.RowState = DataRowState.Deleted Then
+                            ID = Row("ID", DataRowVersion.Original)
+                            Command.CommandText = "DELETE FROM 組合せ WHERE 料理 = " & CStr(ID)
+                            Command.ExecuteNonQuery()
+                        End If
+                    Next Row
+            End Select
+        Finally
+            Cnct.Close()
+        End Try
 
         ' The command builder builds INSERT, UPDATE and DELETE from the last SELECT the adapter
         ' ran in Load, so this saves only the table that was filled last.
+        ' The current row's pending edit is ended first, or Update passes over it.
+        Me.BindingContext(dgvData.DataSource).EndCurrentEdit()
         Adapter.Update(dgvData.DataSource)
         Me.Close()
     End Sub

@@ -91,47 +91,50 @@ Public Class frmMain
 
         'セッションの開始
         cn.Open()
-        For i = 0 To dt_.Rows.Count - 1
-            strFood = dt_.Rows(i).Item("名前")
-            Dim strImg As String = ""
-            '格納するタブの名前を取得
-            cmd.CommandText = "SELECT 分類 FROM 分類 WHERE ID = ?"
-            ' The same command is reused for every row, so the previous parameter must be cleared
-            ' first.
-            cmd.Parameters.Clear()
-            cmd.Parameters.AddWithValue("?", dt_.Rows(i).Item("分類"))
-            ' If no 分類 row has this ID, strKey is Nothing, no tab matches, and the lookup below
-            ' throws.
-            Dim strKey As String = cmd.ExecuteScalar
-            'タブの下にあるリストビューしてやる
-            lsv = Me.pnlMain.Controls("tbcMain").Controls("tbp" & strKey).Controls("lvw" & strKey)
-            ' The image key is the ingredient name, the same key the ImageList entry gets below.
-            lsv.Items.Add(strFood, strFood)
+        Try
+            For i = 0 To dt_.Rows.Count - 1
+                strFood = dt_.Rows(i).Item("名前")
+                Dim strImg As String = ""
+                '格納するタブの名前を取得
+                cmd.CommandText = "SELECT 分類 FROM 分類 WHERE ID = ?"
+                ' The same command is reused for every row, so the previous parameter must be cleared
+                ' first.
+                cmd.Parameters.Clear()
+                cmd.Parameters.AddWithValue("?", dt_.Rows(i).Item("分類"))
+                ' If no 分類 row has this ID, strKey is Nothing, no tab matches, and the lookup below
+                ' throws.
+                Dim strKey As String = cmd.ExecuteScalar
+                'タブの下にあるリストビューしてやる
+                lsv = Me.pnlMain.Controls("tbcMain").Controls("tbp" & strKey).Controls("lvw" & strKey)
+                ' The image key is the ingredient name, the same key the ImageList entry gets below.
+                lsv.Items.Add(strFood, strFood)
 
-            For iFileExst = 0 To Exst.Length - 1
-                '拡張子を変えて検索する
-                strImg = strIMAGE_FOLDER & strFood & Exst(iFileExst)
-                If File.Exists(strImg) = True Then
-                    Exit For
+                For iFileExst = 0 To Exst.Length - 1
+                    '拡張子を変えて検索する
+                    strImg = strIMAGE_FOLDER & strFood & Exst(iFileExst)
+                    If File.Exists(strImg) = True Then
+                        Exit For
+                    End If
+                Next
+                ' Exit For leaves iFileExst below 3. Only a loop that ran to the end leaves it at 3,
+                ' meaning no file was found.
+                If iFileExst = Exst.Length Then
+                    ImageList.Images.Add(strFood, Image.FromFile(strNONE_IMAGE))
+                Else
+                    ImageList.Images.Add(strFood, Image.FromFile(strImg))
                 End If
+
             Next
-            ' Exit For leaves iFileExst below 3. Only a loop that ran to the end leaves it at 3,
-            ' meaning no file was found.
-            If iFileExst = Exst.Length Then
-                ImageList.Images.Add(strFood, Image.FromFile(strNONE_IMAGE))
-            Else
-                ImageList.Images.Add(strFood, Image.FromFile(strImg))
-            End If
+        Finally
+            cn.Close()
 
-        Next
-        cn.Close()
-
-        '解放
-        dt.Dispose()
-        dt_.Dispose()
-        da.Dispose()
-        cmd.Dispose()
-        cn.Dispose()
+            '解放
+            dt.Dispose()
+            dt_.Dispose()
+            da.Dispose()
+            cmd.Dispose()
+            cn.Dispose()
+        End Try
     End Sub
 
     '**************************************************************************

@@ -35,8 +35,11 @@ Public Class DataTests
         Dim frm As frmData = Open(Mode_Name.料理)
         Dim dt As DataTable = frm.dgvData.DataSource
         dt.Rows.Find("肉じゃが").Delete()
+        ' An edit on the current row, still pending when OK is clicked.
+        frm.dgvData.CurrentRow.Cells("ヨミ").Value = "おむれつ2"
 
         frm.btnOK.PerformClick()
+        Assert.Equal("おむれつ2", Scalar("SELECT ヨミ FROM 料理 WHERE 料理 = ?", "オムレツ"))
         Assert.Equal(0L, Scalar("SELECT COUNT(*) FROM 料理 WHERE 料理 = ?", "肉じゃが"))
         Assert.Equal(0L, Scalar("SELECT COUNT(*) FROM 組合せ WHERE 料理 = ?", 1))
         Assert.Equal(20L, Scalar("SELECT COUNT(*) FROM 組合せ"))
