@@ -33,7 +33,7 @@ Partial Class frmData
         Me.optShokuzai = New System.Windows.Forms.RadioButton()
         Me.lblBunrui = New System.Windows.Forms.Label()
         Me.btnFilter = New System.Windows.Forms.Button()
-        Me.Button2 = New System.Windows.Forms.Button()
+        Me.btnCancel = New System.Windows.Forms.Button()
         Me.dgvData = New System.Windows.Forms.DataGridView()
         Me.Panel1.SuspendLayout()
         CType(Me.dgvData, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -58,7 +58,7 @@ Partial Class frmData
         Me.Panel1.Controls.Add(Me.optShokuzai)
         Me.Panel1.Controls.Add(Me.lblBunrui)
         Me.Panel1.Controls.Add(Me.btnFilter)
-        Me.Panel1.Controls.Add(Me.Button2)
+        Me.Panel1.Controls.Add(Me.btnCancel)
         Me.Panel1.Controls.Add(Me.btnOK)
         Me.Panel1.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.Panel1.Location = New System.Drawing.Point(0, 501)
@@ -153,14 +153,14 @@ Partial Class frmData
         Me.btnFilter.UseVisualStyleBackColor = True
         Me.btnFilter.Visible = False
         '
-        'Button2
+        'btnCancel
         '
-        Me.Button2.Location = New System.Drawing.Point(214, 16)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(75, 23)
-        Me.Button2.TabIndex = 2
-        Me.Button2.Text = "取り消し"
-        Me.Button2.UseVisualStyleBackColor = True
+        Me.btnCancel.Location = New System.Drawing.Point(214, 16)
+        Me.btnCancel.Name = "btnCancel"
+        Me.btnCancel.Size = New System.Drawing.Size(75, 23)
+        Me.btnCancel.TabIndex = 2
+        Me.btnCancel.Text = "取り消し"
+        Me.btnCancel.UseVisualStyleBackColor = True
         '
         'dgvData
         '
@@ -193,7 +193,7 @@ Partial Class frmData
     Friend WithEvents btnOK As System.Windows.Forms.Button
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents dgvData As System.Windows.Forms.DataGridView
-    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents btnFilter As System.Windows.Forms.Button
     Friend WithEvents optCook As System.Windows.Forms.RadioButton
     Friend WithEvents optShokuzai As System.Windows.Forms.RadioButton
