@@ -150,7 +150,7 @@ Public Class frmCook
         Dim dt As DataTable
         Dim dv As DataView
         Dim ShokuzaiName As String
-        recipe = CStr(e.Item.SubItems(1).Text)
+        recipe = e.Item.SubItems(1).Text
         str = ""
 
         If (Bikou_Array.ContainsKey(recipe)) Then
